@@ -1,0 +1,61 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_Queue As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Complete As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Incomplete As System.Windows.Forms.TabPage
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tbPause As System.Windows.Forms.ToolStripButton
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbAddFile As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbSettings As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbAbout As System.Windows.Forms.ToolStripButton
+    Friend WithEvents QueueWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lstQueue As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents lstComplete As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TabPage_Error As System.Windows.Forms.TabPage
+    Friend WithEvents lstIncomplete As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstError As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents QueueMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents miQueue_Top As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miQueue_Up As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miQueue_Down As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miQueue_Bottom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FinishedMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents miQueue_Remove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miFinished_Retry As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miFinished_RetryQuick As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents miFinished_Details As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents miFinished_ClearList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miFinished_Remove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPage_Activity As System.Windows.Forms.TabPage
+    Friend WithEvents lstActivity As System.Windows.Forms.ListView
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents miMonitorDetailSetUnpause As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbMonitorDetails_Remove As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbMonitorDetails_SetUnpause As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents panMonitorSidepanel As System.Windows.Forms.Panel
+    Friend WithEvents picFolderCover As System.Windows.Forms.PictureBox
+    Friend WithEvents tbMonitorDetails_ViewFolderCover As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbWizard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MonSetParts As PARBuddy.ucPARSetDetails
+    Friend WithEvents tbMonitorDetails_ViewParts As System.Windows.Forms.ToolStripButton
+    Friend WithEvents miMonitorDetailCopyToClipboard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbMonitorDetails_DeleteFiles As System.Windows.Forms.ToolStripButton
+    Friend WithEvents miMonitorDetailDeleteFiles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColumnHeader49 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader50 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents miCopyMonitor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TabPage_Browser As System.Windows.Forms.TabPage
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tbBrowserRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lstBrowser As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader51 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader53 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader52 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents txtBrowserFolder As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbBrowserAddToQueue As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbBrowserAddToWizard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbBrowserFolder As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ColumnHeader54 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tbBrowserAddToMonitor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbBrowserAddToQuickPAR As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbBrowserAutoScan As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbBrowserScanSubFolders As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ColumnHeader55 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tbBrowserSettings As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbCheckAllMonitors As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tbClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbGlobalPasswordList As System.Windows.Forms.ToolStripButton
+    Friend WithEvents miMonitorDetailRetryPassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BrowserMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents miBrowser_SelectSetInMonitors As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents miBrowser_Refresh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miBrowser_Retry As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents miBrowser_RetryWithPassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miBrowser_PARWizard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miBrowser_AddToQueue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miBrowser_AddToMonitor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miBrowser_QuickPAR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents miBrowser_OpenSourceFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tbTop As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbUp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbDown As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbBottom As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbAddQueueFile As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbRemoveFromQueue As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tbMonitorAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbMonitorDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbMonitorEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStrip6 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStrip7 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStrip8 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tbCompleteRetry As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbCompleteClearList As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbIncompleteRetry As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbIncompleteClearList As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbErrorRetry As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbErrorClearList As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbActivityLogClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbCompleteRetry2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbIncompleteRetry2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbErrorRetry2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbCompleteRetryQuickPAR As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbIncompleteRetryQuickPAR As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbErrorRetryQuickPAR As System.Windows.Forms.ToolStripButton
+    Friend WithEvents miFinished_RetryWithPassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbErrorRetryWithPassword As System.Windows.Forms.ToolStripButton
+    Friend WithEvents miResetMonitorComplete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miResetMonitorFinished As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbBrowserFindInMonitors As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbBrowserOpenSourceFolder As System.Windows.Forms.ToolStripButton
+    Friend WithEvents miMonitorDetailRetryNotSpam As System.Windows.Forms.ToolStripMenuItem
+End Class
