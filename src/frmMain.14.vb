@@ -3,41 +3,6 @@ Imports System.IO
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lstMonitors As System.Windows.Forms.ListView
-    Friend WithEvents lstMonitorDetails As System.Windows.Forms.ListView
-    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
-    Friend WithEvents panMonitorSidepanel As System.Windows.Forms.Panel
-    Friend WithEvents picFolderCover As System.Windows.Forms.PictureBox
-    Friend WithEvents tbMonitorDetails_ViewFolderCover As System.Windows.Forms.ToolStripButton
-    Friend WithEvents MonSetParts As ucPARSetDetails
-    Friend WithEvents tbMonitorDetails_ViewParts As System.Windows.Forms.ToolStripButton
-    Friend WithEvents lstBrowser As System.Windows.Forms.ListView
-    Friend WithEvents txtBrowserFolder As System.Windows.Forms.ToolStripTextBox
-
-    ''' <summary>
-    ''' m_bSystemMonitorPause keeps the set-edit commands from running while another one is in
-    ''' progress.
-    ''' </summary>
-    Private m_bMonitorProcessing As Boolean
-    Private m_bBrowserProcessing As Boolean
-    Private m_bManualPause As Boolean
-    ''' <summary>
-    ''' The set-edit commands also refuse to run while m_bMonitorProcessing is True.
-    ''' </summary>
-    Private m_bSystemMonitorPause As Boolean
-
-    Private m_strCurrentFolderCover As String
-    Private m_dtLastBrowserScan As Date
-    ''' <summary>
-    ''' Image index used for rows of sets that are monitored but have no result yet.
-    ''' </summary>
-    Private Const PROGRESSSTATE_SETPARREPAIRINGPCT As Integer = 11
-    Public m_bProcessNow As Boolean
-    ''' <summary>
-    ''' Holds the sets found by the last browser scan. It is rebuilt on every scan, and browser rows
-    ''' keep references to its sets in Tag.
-    ''' </summary>
-    Private m_BrowserMonitor As clsParMonitor
 
     Private Sub ChangeSetPause(ByVal bPause As Boolean)
         If Me.lstMonitors.SelectedItems.Count <> 1 Then Exit Sub

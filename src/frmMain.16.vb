@@ -25,9 +25,6 @@ Partial Public Class frmMain
         PAR = 14
     End Enum
 
-    'Private consts
-    Private Const PROGRESSSTATE_SETPARSCANNINGPCT As Integer = 10
-    Private Const PROGRESSSTATE_SETPARREPAIRINGPCT As Integer = 11
 
     'Public members
 

@@ -18,13 +18,13 @@ Partial Public Class frmMain
         Me.Text = "PAR Buddy v" & Application.ProductVersion
 
         'Main program init code...
-        sCmdLine = Environment.CommandLine.ToLower.Trim(Chr(34))
-        ' The command line is lowercased and stripped of quotes, so the root path comes back
-        ' lowercased. With "c:\tools\parbuddy.exe" the match is at 8, and nPos + 1 keeps the
-        ' trailing backslash, giving "c:\tools\".
-        nPos = sCmdLine.IndexOf("\parbuddy.exe")
+        sCmdLine = Environment.CommandLine.Trim(Chr(34))
+        ' The command line is stripped of quotes and searched in lower case, so the root path keeps
+        ' its real case. With "C:\Tools\PARBuddy.exe" the match is at 8, and nPos + 1 keeps the
+        ' trailing separator, giving "C:\Tools\".
+        nPos = sCmdLine.ToLower.IndexOf(Path.DirectorySeparatorChar & "parbuddy.exe")
         ' Falls back to this name when the program runs as parbuddy.vshost.exe.
-        If nPos < 0 Then nPos = sCmdLine.IndexOf("\parbuddy.vshost.exe")
+        If nPos < 0 Then nPos = sCmdLine.ToLower.IndexOf(Path.DirectorySeparatorChar & "parbuddy.vshost.exe")
         ' A match at position 0 has no folder before it, so the root path stays empty and the
         ' program closes below.
         If nPos > 0 Then
@@ -38,7 +38,7 @@ Partial Public Class frmMain
 
         'See if PAR2.exe is available
         Try
-            m_bPAR2Exists = File.Exists(g_strRootPath & "PAR2.EXE")
+            m_bPAR2Exists = File.Exists(g_strRootPath & g_Settings.m_strPARApplication)
         Catch ex As Exception
             MsgBox("Error checking for PAR2.EXE !" & vbCr & vbCr & ex.Message, MsgBoxStyle.OkOnly, "PAR Buddy")
         End Try

@@ -5,7 +5,6 @@ Imports System.ComponentModel
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Const PROGRESSSTATE_SETPARREPAIRINGPCT As Integer = 11
 
     ''' <summary>
     ''' Opens the PAR wizard for one .PAR2 file after the duplicate checks. It returns False

@@ -6,8 +6,6 @@ Imports System.IO
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Const PROGRESSSTATE_SETPARSCANNINGPCT As Integer = 10
-    Private Const PROGRESSSTATE_SETPARREPAIRINGPCT As Integer = 11
 
     'PAR status
 

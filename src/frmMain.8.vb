@@ -7,13 +7,6 @@ Partial Public Class frmMain
 
     'Queue stuff
 
-    'Backgroundworker progress updates
-    Private Const PROGRESSSTATE_SETPARSCANNINGPCT As Integer = 10
-    ''' <summary>
-    ''' These values double as ProgressPercentage codes 10 and 11 in QueueWorker_ProgressChanged.
-    ''' </summary>
-    Private Const PROGRESSSTATE_SETPARREPAIRINGPCT As Integer = 11
-
     'Popup notifications
 
 #Region "Jobs - move-, makecover-, delfile-funcs"
