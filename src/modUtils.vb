@@ -98,9 +98,9 @@ Module modUtils
         Dim i As Integer
 
         For i = strFullFilename.Length - 1 To 0 Step -1
-            ' Stopping at the last backslash keeps a dot in a folder name from counting as the
-            ' extension, so "C:\a.b\file" gives "".
-            If strFullFilename(i) = "\" Then Return ""
+            ' Stopping at the last backslash (or the platform's separator) keeps a dot in a folder
+            ' name from counting as the extension, so "C:\a.b\file" gives "".
+            If strFullFilename(i) = "\" OrElse strFullFilename(i) = IO.Path.DirectorySeparatorChar Then Return ""
             If strFullFilename(i) = "." Then
                 Return strFullFilename.Substring(i + 1, strFullFilename.Length - i - 1)
             End If
@@ -114,9 +114,10 @@ Module modUtils
 
         Dim i As Integer
 
-        ' A name without a backslash returns "", unlike OnlyFilename, which returns the input.
+        ' A name without a backslash (or the platform's separator) returns "", unlike OnlyFilename,
+        ' which returns the input.
         For i = strFullFilename.Length - 1 To 0 Step -1
-            If strFullFilename(i) = "\" Then
+            If strFullFilename(i) = "\" OrElse strFullFilename(i) = IO.Path.DirectorySeparatorChar Then
                 Return strFullFilename.Substring(i + 1, strFullFilename.Length - i - 1)
             End If
         Next
@@ -129,9 +130,9 @@ Module modUtils
 
         Dim i As Integer
 
-        ' The result keeps its trailing backslash, so "C:\dl\a.txt" gives "C:\dl\".
+        ' The result keeps its trailing separator, so "C:\dl\a.txt" gives "C:\dl\".
         For i = strFullFilename.Length - 1 To 0 Step -1
-            If strFullFilename(i) = "\" Then
+            If strFullFilename(i) = "\" OrElse strFullFilename(i) = IO.Path.DirectorySeparatorChar Then
                 Return strFullFilename.Substring(0, i + 1)
             End If
         Next
@@ -261,8 +262,8 @@ Module modUtils
         ' An empty path stays empty instead of becoming "\".
         If strSource = "" Then Return strSource
 
-        If strSource.Substring(strSource.Length - 1, 1) <> "\" Then
-            Return strSource & "\"
+        If strSource.Substring(strSource.Length - 1, 1) <> "\" AndAlso strSource.Substring(strSource.Length - 1, 1) <> IO.Path.DirectorySeparatorChar Then
+            Return strSource & IO.Path.DirectorySeparatorChar
         End If
 
         Return strSource
@@ -271,8 +272,8 @@ Module modUtils
 
     Public Function RemoveBackslash(ByVal strSource As String) As String
 
-        ' Removes only one trailing backslash.
-        If Not strSource.EndsWith("\") Then Return strSource
+        ' Removes only one trailing backslash (or platform separator).
+        If Not strSource.EndsWith("\") AndAlso Not strSource.EndsWith(IO.Path.DirectorySeparatorChar) Then Return strSource
         Return strSource.Substring(0, strSource.Length - 1)
 
     End Function
@@ -791,7 +792,7 @@ Success:
             For i = strFullFilename.Length - 1 To 0 Step -1
                 ' Also splits on ":", so "C:file.txt" gives "file.txt". With neither separator,
                 ' the whole input is returned.
-                If (strFullFilename.Substring(i, 1) = "\") Or (strFullFilename.Substring(i, 1) = ":") Then
+                If (strFullFilename.Substring(i, 1) = "\") Or (strFullFilename.Substring(i, 1) = IO.Path.DirectorySeparatorChar) Or (strFullFilename.Substring(i, 1) = ":") Then
                     Return strFullFilename.Substring(i + 1)
                 End If
             Next
