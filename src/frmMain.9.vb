@@ -456,7 +456,7 @@ Partial Public Class frmMain
                 End If
             Case 3
                 If g_Settings.m_bLogErrors = True Then
-                    If System.IO.File.Exists(g_Settings.m_strLogFolder & "PARBuddy_Log_Error.htm") = False Then
+                    If System.IO.File.Exists(g_Settings.m_strLogFolder & "PARBuddy_Log_Errors.htm") = False Then
                         WriteLogData(nResultType)
                     End If
                 End If

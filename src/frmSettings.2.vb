@@ -379,7 +379,7 @@ Partial Public Class frmSettings
 
     End Sub
 
-    Private Sub butNotifyCompletePlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butNotifyCompletePlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butNotifyCompletePlay.Click
 
         ' Do nothing when there is no selection or "(none)" is chosen.
         If lstCompleteSound.SelectedIndex < 0 Then Return

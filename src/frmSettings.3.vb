@@ -107,14 +107,14 @@ Partial Public Class frmSettings
     ''' <summary>
     ''' Each new selection replaces the visible page.
     ''' </summary>
-    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         ShowTab()
     End Sub
 
     ''' <summary>
     ''' Any answer but Yes deletes nothing.
     ''' </summary>
-    Private Sub butDeleteLogFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butDeleteLogFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDeleteLogFiles.Click
 
         If MsgBox("Delete log data now?" & ControlChars.Cr & ControlChars.Cr & "Note: This will delete all existing log files and data.", MsgBoxStyle.YesNo, "Delete Log Data") <> MsgBoxResult.Yes Then Exit Sub
 
@@ -124,7 +124,7 @@ Partial Public Class frmSettings
         ' The in-memory tables are cleared before the files are removed.
         g_MainForm.m_dtLogComplete.Rows.Clear()
         g_MainForm.m_dtLogIncomplete.Rows.Clear()
-        g_MainForm.m_dtLogIncomplete.Rows.Clear()
+        g_MainForm.m_dtLogErrors.Rows.Clear()
 
         DeleteFile(strPath & "PARBuddy_Log_Complete.htm")
         DeleteFile(strPath & "PARBuddy_Log_Incomplete.htm")
