@@ -57,7 +57,7 @@ Public Class Decompressor
                 End If
                 Directory.CreateDirectory(Path.GetDirectoryName(strTarget))
                 Dim crc As UInteger
-                Using input As Stream = entry.OpenEntryStream(), output As New SharpCompress.Crypto.Crc32Stream(File.Create(strTarget))
+                Using input As Stream = entry.OpenEntryStream(), target As FileStream = File.Create(strTarget), output As New SharpCompress.Crypto.Crc32Stream(target)
                     Dim n As Integer = input.Read(buffer, 0, buffer.Length)
                     Do While n > 0
                         output.Write(buffer, 0, n)

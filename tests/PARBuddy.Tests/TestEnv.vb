@@ -77,13 +77,14 @@ Public Module TestEnv
     ''' <summary>Runs ../shared/mkrar.py (the project's archive writer for test input).</summary>
     Public Sub MakeRar(ByVal strFolder As String, ByVal strArgs As String)
         Dim strScript As String = Path.GetFullPath(Path.Combine(RootPath, "../../../../../../shared/mkrar.py"))
-        RunTool("python3", """" & strScript & """ " & strArgs, strFolder)
+        RunTool("python3", """" & strScript & """ " & strArgs.Replace("\", "\\"), strFolder)
     End Sub
 
     ''' <summary>A queue job as the monitor or wizard builds it.</summary>
     Public Function NewJob(ByVal strPar2 As String, ByVal Actions As clsQueueItem.QueueItemAction, Optional ByVal strDest As String = "") As clsQueueItem
         Dim qi As New clsQueueItem
         qi.m_Actions = Actions
+        qi.m_OrgSetting_Actions = Actions
         qi.m_strFilename = strPar2
         qi.m_strSourceFolder = GetPathOnly(strPar2)
         qi.m_strSetName = Path.GetFileNameWithoutExtension(strPar2)
@@ -91,11 +92,31 @@ Public Module TestEnv
         Return qi
     End Function
 
+    ''' <summary>Answers the next dialog of type T that opens, as a user would.</summary>
+    Public Sub AnswerDialog(Of T As Form)(ByVal answer As Action(Of T))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If TypeOf f Is T AndAlso f.Visible Then
+                                           timer.Stop()
+                                           answer(CType(f, T))
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
+
     ''' <summary>Queues the job and lets the program run it: AddToQueue, ProcessNextInQueue, the worker, its completion.</summary>
     Public Function RunJob(ByVal frm As frmMain, ByVal qi As clsQueueItem) As clsQueueItem
         CallPrivate(frm, "AddToQueue", qi, False)
+        Return FinishQueue(frm, qi)
+    End Function
+
+    ''' <summary>Starts the queue as the program's timer does and waits until it is empty.</summary>
+    Public Function FinishQueue(ByVal frm As frmMain, ByVal qi As clsQueueItem) As clsQueueItem
         CallPrivate(frm, "ProcessNextInQueue")
-        Dim worker As BackgroundWorker = GetPrivate(frm, "_QueueWorker")
+        Dim worker As BackgroundWorker = frm.QueueWorker
         Dim dtEnd As DateTime = Now.AddSeconds(60)
         Do While (worker.IsBusy OrElse frm.lstQueue.Items.Count > 0) AndAlso Now < dtEnd
             Application.DoEvents()
