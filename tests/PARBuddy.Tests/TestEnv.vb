@@ -19,6 +19,10 @@ Public Module TestEnv
 
     ''' <summary>The program's globals as frmMain_Load leaves them, with a new data folder.</summary>
     Public Sub Reset()
+        ' The stand-ins go beside the program, as start.sh puts them.
+        For Each strStub As String In {"par2.exe", "parbuddy.cmd"}
+            File.Copy(Path.GetFullPath(Path.Combine(RootPath, "../../../../../stubs/" & strStub)), RootPath & strStub, True)
+        Next
         g_strRootPath = RootPath
         g_strUserDataPath = NewFolder()
         g_Settings = New PARBuddySettings
