@@ -5,13 +5,19 @@
 Public Class QueueTests
 
     <Fact>
-    Public Sub VerifyJobOfCompleteSetEndsComplete()
+    Public Sub VerifyJobOfCompleteSetEndsCompleteAndIsLogged()
         Dim frm As frmMain = NewMainForm()
+        g_Settings.m_strLogFolder = NewFolder()
         Dim strFolder As String = NewFolder()
         Dim strPar2 As String = MakeSet(strFolder, "Holiday", "a.bin=20000", "b.bin=15000")
         Dim qi As clsQueueItem = RunJob(frm, NewJob(strPar2, clsQueueItem.QueueItemAction.CheckOnly))
         Assert.Equal(clsQueueItem.QueueItemResult.Complete, qi.m_Result)
         Assert.Equal(1, frm.lstComplete.Items.Count)
+        ' The HTML log is written from the Default theme's templates.
+        Dim strLog As String = File.ReadAllText(g_Settings.m_strLogFolder & "PARBuddy_Log_Complete.htm")
+        Assert.Contains("<td>Holiday</td>", strLog)
+        Assert.Contains("</html>", strLog)
+        Assert.DoesNotContain("{PARBUDDY_", strLog)
     End Sub
 
     ''' <summary>Breaks one byte in the middle of a file.</summary>

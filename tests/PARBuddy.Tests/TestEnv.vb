@@ -19,6 +19,7 @@ Public Module TestEnv
 
     ''' <summary>The program's globals as frmMain_Load leaves them, with a new data folder.</summary>
     Public Sub Reset()
+        If m_MessageBoxTimer IsNot Nothing Then m_MessageBoxTimer.Stop()
         ' The stand-ins go beside the program, as start.sh puts them.
         For Each strStub As String In {"par2.exe", "parbuddy.cmd"}
             File.Copy(Path.GetFullPath(Path.Combine(RootPath, "../../../../../stubs/" & strStub)), RootPath & strStub, True)
@@ -110,6 +111,24 @@ Public Module TestEnv
                                End Sub
         timer.Start()
     End Sub
+
+    Private m_MessageBoxTimer As Timer
+
+    ''' <summary>Answers every message box that opens until the next Reset, and lists their titles.</summary>
+    Public Function AnswerMessageBoxes(ByVal result As DialogResult) As List(Of String)
+        Dim titles As New List(Of String)
+        m_MessageBoxTimer = New Timer With {.Interval = 100}
+        AddHandler m_MessageBoxTimer.Tick, Sub()
+                                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                                   If f.GetType().Name.Contains("MessageBox") AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                                                       titles.Add(f.Text)
+                                                       f.DialogResult = result
+                                                   End If
+                                               Next
+                                           End Sub
+        m_MessageBoxTimer.Start()
+        Return titles
+    End Function
 
     ''' <summary>Queues the job and lets the program run it: AddToQueue, ProcessNextInQueue, the worker, its completion.</summary>
     Public Function RunJob(ByVal frm As frmMain, ByVal qi As clsQueueItem) As clsQueueItem

@@ -1,0 +1,52 @@
+''' <summary>The settings dialog's pages and its log data button, and the log files they act on.</summary>
+Public Class SettingsTests
+
+    <Fact>
+    Public Sub SelectedNodeShowsItsPage()
+        Reset()
+        Using frm As New frmSettings(g_Settings)
+            frm.Show()
+            frm.TreeView1.SelectedNode = frm.TreeView1.Nodes.Find("SPAMDETECTION", True)(0)
+            Assert.Equal({frm.TabPage_SpamDetection}, frm.TabControl1.TabPages.Cast(Of TabPage).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteLogDataEmptiesTheThreeLogs()
+        Dim frmMain As frmMain = NewMainForm()
+        Dim strLogs As String = NewFolder()
+        Dim files As New List(Of String)
+        For Each strName As String In {"Complete", "Incomplete", "Errors"}
+            files.Add(strLogs & "PARBuddy_Log_" & strName & ".htm")
+            files.Add(g_strUserDataPath & "LogData_" & strName & ".data")
+        Next
+        For Each dt As DataTable In {frmMain.m_dtLogComplete, frmMain.m_dtLogIncomplete, frmMain.m_dtLogErrors}
+            dt.Rows.Add(dt.NewRow())
+        Next
+        For Each strFile As String In files
+            File.WriteAllText(strFile, "log")
+        Next
+        g_Settings.m_strLogFolder = strLogs
+        Using frm As New frmSettings(g_Settings)
+            frm.Show()
+            frm.TreeView1.SelectedNode = frm.TreeView1.Nodes.Find("LOGFILES", True)(0)
+            Dim titles As List(Of String) = AnswerMessageBoxes(DialogResult.Yes)
+            frm.butDeleteLogFiles.PerformClick()
+            Assert.Equal("Delete Log Data", titles(0))
+        End Using
+        Assert.Equal(0, frmMain.m_dtLogComplete.Rows.Count + frmMain.m_dtLogIncomplete.Rows.Count + frmMain.m_dtLogErrors.Rows.Count)
+        Assert.Empty(files.Where(Function(f) File.Exists(f)))
+    End Sub
+
+    <Fact>
+    Public Sub ErrorsLogIsFoundUnderItsName()
+        Dim frm As frmMain = NewMainForm()
+        g_Settings.m_strLogFolder = NewFolder()
+        Dim strLog As String = g_Settings.m_strLogFolder & "PARBuddy_Log_Errors.htm"
+        CallPrivate(frm, "EnsureLogFile", 3L)
+        Assert.True(File.Exists(strLog))
+        File.WriteAllText(strLog, "kept")
+        CallPrivate(frm, "EnsureLogFile", 3L)
+        Assert.Equal("kept", File.ReadAllText(strLog))
+    End Sub
+End Class
