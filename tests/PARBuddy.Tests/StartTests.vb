@@ -90,7 +90,7 @@ Public Class StartTests
                         If kv.Value.StartsWith("PAR Buddy v") Then strMain = kv.Key
                     Next
                 Loop
-                Assert.NotNull(strMain)
+                Assert.True(strMain IsNot Nothing, String.Join("|", Windows().Values) & " exited=" & p.HasExited)
                 Threading.Thread.Sleep(3000)
                 ' Load ended without a message box: the main window is the program's only visible window.
                 Assert.Equal({"PAR Buddy v" & GetType(frmMain).Assembly.GetName().Version.ToString(3)}, Windows().Values.ToArray())
