@@ -13,6 +13,8 @@ Public Class frmSetFiles
     Private Sub frmSetFiles_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lstFiles.Items.Clear()
         For Each fileinfo As clsParFileInfo In m_Files.Files
+            ' The set's own PAR files are not target files.
+            If fileinfo.m_Status = clsParFileInfo.FileStatus.None OrElse fileinfo.m_Status = clsParFileInfo.FileStatus.PAR Then Continue For
             Dim lvi As ListViewItem = lstFiles.Items.Add(fileinfo.m_strFilename)
             lvi.SubItems.Add(StatusText(fileinfo.m_Status))
             lvi.SubItems.Add(fileinfo.m_Size.ToString("#,##0"))

@@ -80,20 +80,21 @@ Public Class StartTests
         Dim psi As New ProcessStartInfo("sh", """" & strStart & """") With {.UseShellExecute = False}
         psi.EnvironmentVariables("XDG_CONFIG_HOME") = strConfig
         Dim strSettings As String = strConfig & "PAR Buddy/PARBuddySettings.xml"
+        Dim before As New List(Of String)(Windows().Keys)
         Using p As Process = Process.Start(psi)
             Try
                 Dim strMain As String = Nothing
                 Dim dtEnd As DateTime = Now.AddSeconds(120)
                 Do While strMain Is Nothing AndAlso Now < dtEnd AndAlso Not p.HasExited
                     Threading.Thread.Sleep(500)
-                    For Each kv In Windows()
+                    For Each kv In Windows().Where(Function(w) Not before.Contains(w.Key))
                         If kv.Value.StartsWith("PAR Buddy v") Then strMain = kv.Key
                     Next
                 Loop
                 Assert.True(strMain IsNot Nothing, String.Join("|", Windows().Values) & " exited=" & p.HasExited)
                 Threading.Thread.Sleep(3000)
                 ' Load ended without a message box: the main window is the program's only visible window.
-                Assert.Equal({"PAR Buddy v" & GetType(frmMain).Assembly.GetName().Version.ToString(3)}, Windows().Values.ToArray())
+                Assert.Equal({"PAR Buddy v" & GetType(frmMain).Assembly.GetName().Version.ToString(3)}, Windows().Where(Function(w) Not before.Contains(w.Key)).Select(Function(w) w.Value).ToArray())
                 Assert.True(Directory.Exists(strConfig & "PAR Buddy"))
                 Assert.False(File.Exists(strSettings))
 
