@@ -49,4 +49,25 @@ Public Class SettingsTests
         CallPrivate(frm, "EnsureLogFile", 3L)
         Assert.Equal("kept", File.ReadAllText(strLog))
     End Sub
+
+    <Fact>
+    Public Sub AssociateRegistersThePar2FileType()
+        Reset()
+        Using frm As New frmSettings(g_Settings)
+            frm.Show()
+            frm.TreeView1.SelectedNode = frm.TreeView1.Nodes.Find("MISC", True)(0)
+            Dim titles As List(Of String) = AnswerMessageBoxes(DialogResult.Yes)
+            frm.butAssosiate.PerformClick()
+            Assert.Equal("Associate PAR2 Files", titles(0))
+        End Using
+        Using keyExt As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(".par2")
+            Assert.Equal("PARBuddy.par2", keyExt.GetValue(""))
+            Assert.Equal("application/PARBuddy", keyExt.GetValue("Content Type"))
+        End Using
+        Using keyType As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("PARBuddy.par2")
+            Assert.Equal("PAR Buddy", keyType.GetValue(""))
+            Assert.Equal(RootPath & "PARBuddy.exe,0", keyType.OpenSubKey("DefaultIcon").GetValue(""))
+            Assert.Equal("""" & RootPath & "PARBuddy.exe"" ""%1""", keyType.OpenSubKey("shell\open\command").GetValue(""))
+        End Using
+    End Sub
 End Class
