@@ -117,7 +117,7 @@ Partial Public Class frmMain
                 Dim bDummy2 As Boolean = HasRARHeader(strPath & strFilename)
                 If bDummy2 = False Then Return False
 
-                Dim str002 As String = strDummy.Substring(0, strDummy.Length - 4) & ".002"
+                Dim str002 As String = strFilename.Substring(0, strFilename.Length - 4) & ".002"
                 bDummy2 = HasRARHeader(strPath & str002)
                 If bDummy2 = False Then Return False
 

@@ -48,6 +48,19 @@ Public Class UnpackTests
     End Sub
 
     <Fact>
+    Public Sub NumberedSplitVolumesAreUnpackedFromTheFirst()
+        MakeRar(m_strSource, "--volume-size 1500 Movie movie.txt readme.txt")
+        Dim parts As New List(Of String)
+        For n As Integer = 1 To Directory.GetFiles(m_strSource, "Movie.part*.rar").Length
+            parts.Add("Movie.00" & n)
+            File.Move(m_strSource & "Movie.part" & n & ".rar", m_strSource & parts.Last())
+        Next
+        Dim qi As clsQueueItem = RunJob(NewMainForm(), NewJob(MakeSet(m_strSource, "Movie", parts.ToArray()), clsQueueItem.QueueItemAction.CheckRepairUnpack, m_strDest))
+        AssertUnpacked(qi, "")
+        Assert.Contains("in 1 RAR set(s)", qi.m_strResult)
+    End Sub
+
+    <Fact>
     Public Sub SubFoldersAreKeptOrFlattened()
         Dim frm As frmMain = NewMainForm()
         Dim qi As clsQueueItem = Unpack(frm, "Movie.rar sub\movie.txt=movie.txt sub\readme.txt=readme.txt")
