@@ -367,10 +367,8 @@ Public Class clsParMonitor
                     bMatchParent = m_Settings.m_Folders.Contains(strFolder)
                     If (bMatchParent = False) Then
                         'extract last folder part only
-                        If (strFolder.EndsWith("\") OrElse strFolder.EndsWith(IO.Path.DirectorySeparatorChar)) Then
-                            strFolder = strFolder.Substring(0, strFolder.Length - 1)
-                        End If
-                        Dim nPos As Integer = Math.Max(strFolder.LastIndexOf("\"), strFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
+                        strFolder = RemoveBackslash(strFolder)
+                        Dim nPos As Integer = strFolder.LastIndexOfAny(PathSeparators)
                         If (nPos > 0) Then
                             strFolder = strFolder.Substring(nPos + 1).Trim
                             If (strFolder.Length > 0) Then

@@ -379,7 +379,7 @@ Partial Public Class frmMain
                             ' give "Sub\a.txt". Only remainders containing a backslash are moved,
                             ' so top-level files stay where they are.
                             Dim strRootFile As String = strFile.Substring(qi.m_strDestinationFolder.Length)
-                            If strRootFile.Contains("\") OrElse strRootFile.Contains(Path.DirectorySeparatorChar) Then
+                            If strRootFile.IndexOfAny(PathSeparators) >= 0 Then
                                 strRootFile = OnlyFilename(strRootFile)
 
                                 strRootFile = qi.m_strDestinationFolder & OnlyFilename(strRootFile)

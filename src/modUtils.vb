@@ -93,6 +93,16 @@ Module modUtils
 
     End Function
 
+    ''' <summary>
+    ''' The characters that separate folders in a path: the backslash the program writes, and the
+    ''' platform's own separator, which paths returned by the system use.
+    ''' </summary>
+    Public ReadOnly PathSeparators() As Char = {"\"c, IO.Path.DirectorySeparatorChar}
+
+    Public Function IsPathSeparator(ByVal ch As Char) As Boolean
+        Return Array.IndexOf(PathSeparators, ch) >= 0
+    End Function
+
     Public Function GetExtentionOnly(ByVal strFullFilename As String) As String
 
         Dim i As Integer
@@ -100,7 +110,7 @@ Module modUtils
         For i = strFullFilename.Length - 1 To 0 Step -1
             ' Stopping at the last backslash (or the platform's separator) keeps a dot in a folder
             ' name from counting as the extension, so "C:\a.b\file" gives "".
-            If strFullFilename(i) = "\" OrElse strFullFilename(i) = IO.Path.DirectorySeparatorChar Then Return ""
+            If IsPathSeparator(strFullFilename(i)) Then Return ""
             If strFullFilename(i) = "." Then
                 Return strFullFilename.Substring(i + 1, strFullFilename.Length - i - 1)
             End If
@@ -117,7 +127,7 @@ Module modUtils
         ' A name without a backslash (or the platform's separator) returns "", unlike OnlyFilename,
         ' which returns the input.
         For i = strFullFilename.Length - 1 To 0 Step -1
-            If strFullFilename(i) = "\" OrElse strFullFilename(i) = IO.Path.DirectorySeparatorChar Then
+            If IsPathSeparator(strFullFilename(i)) Then
                 Return strFullFilename.Substring(i + 1, strFullFilename.Length - i - 1)
             End If
         Next
@@ -132,7 +142,7 @@ Module modUtils
 
         ' The result keeps its trailing separator, so "C:\dl\a.txt" gives "C:\dl\".
         For i = strFullFilename.Length - 1 To 0 Step -1
-            If strFullFilename(i) = "\" OrElse strFullFilename(i) = IO.Path.DirectorySeparatorChar Then
+            If IsPathSeparator(strFullFilename(i)) Then
                 Return strFullFilename.Substring(0, i + 1)
             End If
         Next
@@ -262,7 +272,7 @@ Module modUtils
         ' An empty path stays empty instead of becoming "\".
         If strSource = "" Then Return strSource
 
-        If strSource.Substring(strSource.Length - 1, 1) <> "\" AndAlso strSource.Substring(strSource.Length - 1, 1) <> IO.Path.DirectorySeparatorChar Then
+        If Not IsPathSeparator(strSource(strSource.Length - 1)) Then
             Return strSource & IO.Path.DirectorySeparatorChar
         End If
 
@@ -273,7 +283,7 @@ Module modUtils
     Public Function RemoveBackslash(ByVal strSource As String) As String
 
         ' Removes only one trailing backslash (or platform separator).
-        If Not strSource.EndsWith("\") AndAlso Not strSource.EndsWith(IO.Path.DirectorySeparatorChar) Then Return strSource
+        If strSource.Length = 0 OrElse Not IsPathSeparator(strSource(strSource.Length - 1)) Then Return strSource
         Return strSource.Substring(0, strSource.Length - 1)
 
     End Function
@@ -792,7 +802,7 @@ Success:
             For i = strFullFilename.Length - 1 To 0 Step -1
                 ' Also splits on ":", so "C:file.txt" gives "file.txt". With neither separator,
                 ' the whole input is returned.
-                If (strFullFilename.Substring(i, 1) = "\") Or (strFullFilename.Substring(i, 1) = IO.Path.DirectorySeparatorChar) Or (strFullFilename.Substring(i, 1) = ":") Then
+                If IsPathSeparator(strFullFilename(i)) Or (strFullFilename.Substring(i, 1) = ":") Then
                     Return strFullFilename.Substring(i + 1)
                 End If
             Next
