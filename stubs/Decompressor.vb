@@ -7,9 +7,9 @@ Imports SharpCompress.Readers
 
 Public Class Decompressor
 
+    ''' <summary>What the Unpacking handler answers; the program's handler leaves it as it is.</summary>
     Public Enum RarDisposition
         [Continue] = 0
-        Cancel = 1
     End Enum
 
     Public Class RAREntry
@@ -62,9 +62,7 @@ Public Class Decompressor
                     Do While n > 0
                         output.Write(buffer, 0, n)
                         lDone += n
-                        Dim disposition As RarDisposition = RarDisposition.Continue
-                        RaiseEvent Unpacking(lTotal, lDone, disposition)
-                        If disposition = RarDisposition.Cancel Then Throw New OperationCanceledException("Unpacking cancelled")
+                        RaiseEvent Unpacking(lTotal, lDone, RarDisposition.Continue)
                         n = input.Read(buffer, 0, buffer.Length)
                     Loop
                     crc = output.Crc
