@@ -49,10 +49,6 @@ Public Module TestEnv
         End Try
     End Function
 
-    Public Function GetPrivate(ByVal obj As Object, ByVal strName As String) As Object
-        Return obj.GetType().GetField(strName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(obj)
-    End Function
-
     Public Sub RunTool(ByVal strFile As String, ByVal strArgs As String, ByVal strFolder As String)
         Dim psi As New ProcessStartInfo(strFile, strArgs) With {.UseShellExecute = False, .WorkingDirectory = strFolder, .RedirectStandardOutput = True}
         Using p As Process = Process.Start(psi)
