@@ -3,7 +3,7 @@
 cd "$(dirname "$0")"
 OUT=src/bin/Debug/net48
 dotnet build src/PARBuddy.vbproj -nologo -v q >/dev/null || exit 1
-cp stubs/par2.exe stubs/parbuddy.cmd "$OUT/" 2>/dev/null
+install -m 755 stubs/par2.exe stubs/parbuddy.cmd "$OUT/" 2>/dev/null
 mkdir -p "${XDG_CONFIG_HOME:-$HOME/.config}"
 export MONO_IOMAP=all
 export TEMP="${TEMP:-${TMPDIR:-/tmp}}"

@@ -123,7 +123,7 @@ Public Class clsParMonitor
                     If (Not oSet.m_Paused) Then
                         If (oSet.m_State <> clsParMonitorSet.SetState.FinishedComplete) Then
                             strPath = oSet.m_strFolder
-                            strMask = "*.par2"
+                            strMask = "*"
 
                             If (System.IO.Directory.Exists(strPath)) Then
                                 strFiles = System.IO.Directory.GetFiles(strPath, strMask)
@@ -156,7 +156,7 @@ Public Class clsParMonitor
                     If (System.IO.Directory.Exists(strPath)) Then
                         Dim strParentPath As String
                         'check for par2 files
-                        strFiles = System.IO.Directory.GetFiles(strPath, "*.par2")
+                        strFiles = System.IO.Directory.GetFiles(strPath, "*")
                         For Each strFile In strFiles
                             If (IsValidPAR2File(strFile)) Then
                                 'get path part

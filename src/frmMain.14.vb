@@ -557,7 +557,7 @@ Partial Public Class frmMain
                 oSearch = SearchOption.AllDirectories
             End If
 
-            strFiles = Directory.GetFiles(g_Settings.m_strBrowserFolder, "*.PAR2", oSearch)
+            strFiles = Directory.GetFiles(g_Settings.m_strBrowserFolder, "*", oSearch)
             For Each strFile In strFiles
                 strFolder = modUtils.GetPathOnly(strFile)
                 strFilename = modUtils.GetFilenameOnly(strFile)

@@ -251,7 +251,7 @@ Partial Public Class frmMain
     Private Sub tbAddQueueFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbAddQueueFile.Click
         Dim [OF] As OpenFileDialog = New OpenFileDialog
         [OF].Title = "Add PAR file to queue"
-        [OF].Filter = "PAR2 files (*.PAR2)|*.PAR2||"
+        [OF].Filter = "PAR2 files (*.par2;*.PAR2)|*.par2;*.PAR2||"
         ' With CheckFileExists off, a typed name that does not exist is still passed to AddFile.
         [OF].CheckFileExists = False
         If [OF].ShowDialog() <> DialogResult.OK Then Return
@@ -294,6 +294,7 @@ Partial Public Class frmMain
             ' The index is taken from the row captured before the confirmation dialog, not from
             ' the current selection.
             lstQueue.Items.RemoveAt(QueueItem.Index)
+            UpdateTabCaptions()
             UpdateBrowserList()
 
             m_bSystemQueuePause = False

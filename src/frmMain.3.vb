@@ -243,8 +243,8 @@ Partial Public Class frmMain
             ' An empty ini file leaves the default user data path in place.
             If strIni.Length = 0 Then Exit Sub
 
-            ' CRLF and bare CR line endings are both split on CR.
-            strIni = strIni.Replace(vbCrLf, vbCr)
+            ' CRLF, bare CR and bare LF line endings are all split on CR.
+            strIni = strIni.Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
 
             strTemp = Split(strIni, vbCr)
             strSettingsFolder = ""

@@ -634,7 +634,7 @@ Partial Public Class frmMain
         Dim dlgFile As New OpenFileDialog
         With dlgFile
             .Title = "Select PAR file for Wizard"
-            .Filter = "PAR2 files (*.PAR2)|*.PAR2||"
+            .Filter = "PAR2 files (*.par2;*.PAR2)|*.par2;*.PAR2||"
             ' A name may be typed that doesn't exist yet; it is passed to AddFile unchecked.
             .CheckFileExists = False
             If .ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -22,14 +22,12 @@ Partial Class frmSetFiles
         Me.lstFiles = New System.Windows.Forms.ListView()
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader()
         Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnHeader4 = New System.Windows.Forms.ColumnHeader()
         Me.butOK = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'lstFiles
         '
-        Me.lstFiles.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader4})
+        Me.lstFiles.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2})
         Me.lstFiles.FullRowSelect = True
         Me.lstFiles.Location = New System.Drawing.Point(12, 12)
         Me.lstFiles.Name = "lstFiles"
@@ -40,11 +38,6 @@ Partial Class frmSetFiles
         Me.ColumnHeader1.Width = 260
         Me.ColumnHeader2.Text = "Status"
         Me.ColumnHeader2.Width = 100
-        Me.ColumnHeader3.Text = "Size"
-        Me.ColumnHeader3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ColumnHeader3.Width = 70
-        Me.ColumnHeader4.Text = "Date"
-        Me.ColumnHeader4.Width = 100
         '
         'butOK
         '
@@ -77,7 +70,5 @@ Partial Class frmSetFiles
     Friend WithEvents lstFiles As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
     Friend WithEvents butOK As System.Windows.Forms.Button
 End Class

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Lists the target files of a set with their status, size and date.
+''' Lists the target files of a set with their status.
 ''' </summary>
 Public Class frmSetFiles
 
@@ -17,8 +17,6 @@ Public Class frmSetFiles
             If fileinfo.m_Status = clsParFileInfo.FileStatus.None OrElse fileinfo.m_Status = clsParFileInfo.FileStatus.PAR Then Continue For
             Dim lvi As ListViewItem = lstFiles.Items.Add(fileinfo.m_strFilename)
             lvi.SubItems.Add(StatusText(fileinfo.m_Status))
-            lvi.SubItems.Add(fileinfo.m_Size.ToString("#,##0"))
-            lvi.SubItems.Add(If(fileinfo.m_DateTime = Nothing, "", fileinfo.m_DateTime.ToString()))
         Next
     End Sub
 

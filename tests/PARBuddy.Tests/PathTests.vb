@@ -43,14 +43,33 @@ Public Class PathTests
     End Sub
 
     <Fact>
-    Public Sub BrowserScanListsASet()
+    Public Sub BrowserAndMonitorsFindPar2FilesInEitherCase()
         Dim frm As frmMain = NewMainForm()
         Dim strFolder As String = NewFolder()
         MakeSet(strFolder, "Holiday", "a.bin=20000")
-        File.Move(strFolder & "Holiday.par2", strFolder & "Holiday.PAR2")
+        MakeSet(strFolder, "Work", "b.bin=15000")
+        For Each strFile As String In Directory.GetFiles(strFolder, "Work*.par2")
+            File.Move(strFile, Path.ChangeExtension(strFile, ".PAR2"))
+        Next
         g_Settings.m_strBrowserFolder = strFolder
         CallPrivate(frm, "BrowserScan")
-        Assert.Equal("Holiday", Assert.Single(frm.lstBrowser.Items.Cast(Of ListViewItem)).Text)
+        Assert.Equal({"Holiday", "Work"}, frm.lstBrowser.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(s) s).ToArray())
+
+        Dim mon As New clsParMonitor
+        mon.m_Settings.m_Folders.Add(strFolder)
+        RunMonitors(frm, mon)
+        Assert.Equal({"Holiday", "Work"}, mon.m_Sets.Cast(Of clsParMonitorSet).Select(Function(s) s.m_strSetName).OrderBy(Function(s) s).ToArray())
+
+        ' QuickAdd of the .PAR2 set to a monitor without folders: its pass finds the set's files.
+        g_Monitors.m_Monitors.Add(New PARBuddyMonitorSettings)
+        CallPrivate(frm, "ListMonitors")
+        Dim quick As clsParMonitor = CType(frm.lstMonitors.Items(0).Tag, clsParMonitor)
+        Assert.NotEqual(IntPtr.Zero, frm.lstBrowser.Handle)
+        frm.lstBrowser.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Work").Selected = True
+        CallPrivate(frm, "miBrowser_AddToMonitorQuick_DropDownItemClicked", frm.miBrowser_AddToMonitorQuick, New ToolStripItemClickedEventArgs(New ToolStripMenuItem With {.Tag = quick}))
+        RunMonitors(frm, quick)
+        Dim quickSet As clsParMonitorSet = Assert.Single(quick.m_Sets.Cast(Of clsParMonitorSet))
+        Assert.NotNull(quickSet.m_PARFiles.GetFile("Work.PAR2"))
     End Sub
 
     <Fact>

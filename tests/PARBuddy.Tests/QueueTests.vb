@@ -20,6 +20,21 @@ Public Class QueueTests
         Assert.DoesNotContain("{PARBUDDY_", strLog)
     End Sub
 
+    <Fact>
+    Public Sub RemovedJobLeavesTheQueueAndItsCount()
+        Dim frm As frmMain = NewMainForm()
+        For Each strSet As String In {"Holiday", "Work"}
+            CallPrivate(frm, "AddToQueue", NewJob(NewFolder() & strSet & ".par2", clsQueueItem.QueueItemAction.CheckOnly), False)
+        Next
+        Assert.NotEqual(IntPtr.Zero, frm.lstQueue.Handle)
+        frm.lstQueue.Items(1).Selected = True
+        Dim titles As List(Of String) = AnswerMessageBoxes(DialogResult.Yes)
+        CallPrivate(frm, "tbRemoveFromQueue_Click", Nothing, EventArgs.Empty)
+        Assert.Equal({"Remove Job"}, titles.ToArray())
+        Assert.Equal("Holiday", Assert.Single(frm.lstQueue.Items.Cast(Of ListViewItem)).Text)
+        Assert.Equal("Job Queue (1)", frm.TabPage_Queue.Text)
+    End Sub
+
     ''' <summary>Breaks one byte in the middle of a file.</summary>
     Private Shared Sub Damage(ByVal strFile As String)
         Dim data() As Byte = File.ReadAllBytes(strFile)

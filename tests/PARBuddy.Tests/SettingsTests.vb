@@ -39,6 +39,19 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub IniWithLinuxLineEndsMovesTheDataFolder()
+        Dim frm As frmMain = NewMainForm()
+        Dim strFolder As String = NewFolder()
+        File.WriteAllText(RootPath & "parbuddy.ini", "[PAR Buddy]" & vbLf & "SettingsFolder=" & strFolder.TrimEnd(Path.DirectorySeparatorChar) & vbLf)
+        Try
+            CallPrivate(frm, "DetectSettingsFolder")
+        Finally
+            File.Delete(RootPath & "parbuddy.ini")
+        End Try
+        Assert.Equal(strFolder, g_strUserDataPath)
+    End Sub
+
+    <Fact>
     Public Sub ErrorsLogIsFoundUnderItsName()
         Dim frm As frmMain = NewMainForm()
         g_Settings.m_strLogFolder = NewFolder()

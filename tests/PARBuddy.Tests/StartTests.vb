@@ -75,10 +75,13 @@ Public Class StartTests
 
     <Fact>
     Public Sub StartOpensMainWindowAndCloseSavesSettings()
-        Dim strConfig As String = NewFolder()
+        ' A new HOME: no settings and no Mono registry that other tests or earlier runs left.
+        Dim strHome As String = NewFolder()
+        Dim strConfig As String = strHome & ".config/"
         Dim strStart As String = Path.GetFullPath(Path.Combine(RootPath, "../../../../../start.sh"))
         Dim psi As New ProcessStartInfo("sh", """" & strStart & """") With {.UseShellExecute = False}
-        psi.EnvironmentVariables("XDG_CONFIG_HOME") = strConfig
+        psi.EnvironmentVariables("HOME") = strHome
+        psi.EnvironmentVariables.Remove("XDG_CONFIG_HOME")
         Dim strSettings As String = strConfig & "PAR Buddy/PARBuddySettings.xml"
         Dim before As New List(Of String)(Windows().Keys)
         Using p As Process = Process.Start(psi)
@@ -101,6 +104,8 @@ Public Class StartTests
                 CloseWindow(New IntPtr(CLng(strMain)))
                 Assert.True(p.WaitForExit(30000))
                 Assert.True(File.Exists(strSettings))
+                ' The stand-ins beside the program can be run (the old PAR mode runs parbuddy.cmd).
+                RunTool("test", "-x parbuddy.cmd -a -x par2.exe", Path.GetFullPath(Path.Combine(RootPath, "../../../../../src/bin/Debug/net48")))
             Finally
                 If Not p.HasExited Then p.Kill()
             End Try
