@@ -37,7 +37,7 @@ Partial Class frmSetFiles
         Me.ColumnHeader1.Text = "Filename"
         Me.ColumnHeader1.Width = 260
         Me.ColumnHeader2.Text = "Status"
-        Me.ColumnHeader2.Width = 100
+        Me.ColumnHeader2.Width = 140
         '
         'butOK
         '
