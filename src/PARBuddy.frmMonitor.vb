@@ -662,6 +662,7 @@ Public Class frmMonitor
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
         frm = Nothing
     End Sub
 
