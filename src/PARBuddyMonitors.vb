@@ -88,7 +88,7 @@ Imports VB = Microsoft.VisualBasic
 
 		Dim MonitorsToReturn As New PARBuddyMonitors
 		Dim DataKey As RegistryKey
-		Dim rkMain As RegistryKey, rkQueue As RegistryKey
+		Dim rkMain As RegistryKey, rkQueue As RegistryKey = Nothing
 		Dim nActions As Integer
 
 		Try
@@ -170,6 +170,8 @@ Imports VB = Microsoft.VisualBasic
 							setting.Validate()
 							MonitorsToReturn.m_Monitors.Add(setting)
 						Catch ex As Exception
+						Finally
+							If (Not rkQueue Is Nothing) Then rkQueue.Close()
 						End Try
 					Next
 				End If
