@@ -206,7 +206,7 @@ Imports System.IO
     'checks
     Public Shared Function HasRegistrySettings() As Boolean
         Dim objKey As RegistryKey
-        Dim objSuBKey As RegistryKey
+        Dim objSuBKey As RegistryKey = Nothing
         Try
             objKey = Registry.CurrentUser
             objSuBKey = objKey.OpenSubKey("Software\PARBuddy\PARBuddy", False)
@@ -218,6 +218,7 @@ Imports System.IO
         Catch ex As Exception
             SELROZAThrowException("[PARBuddySettings][HasRegistrySettings]", "Error checking registry settings.", "", ex)
         Finally
+            If Not objSuBKey Is Nothing Then objSuBKey.Close()
             objSuBKey = Nothing
             objKey = Nothing
         End Try
