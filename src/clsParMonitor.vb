@@ -540,6 +540,7 @@ Public Class clsParMonitor
             Dim oSet As clsParMonitorSet = CType(m_Sets(n), clsParMonitorSet)
             'only delete active sets
             If (oSet.m_State <> clsParMonitorSet.SetState.FinishedComplete AndAlso oSet.m_State <> clsParMonitorSet.SetState.FinishedError) Then
+                oSet.m_bDeleted = True
                 m_Sets.RemoveAt(n)
             End If
         Next
