@@ -37,8 +37,8 @@ Public Class frmDetails
         txtDestinationFolder.Text = m_QueueItem.m_strDestinationFolder
         txtStarted.Text = m_QueueItem.m_dtStarted.ToShortDateString() + " " + m_QueueItem.m_dtStarted.ToLongTimeString()
         txtEnded.Text = m_QueueItem.m_dtFinished.ToShortDateString() + " " + m_QueueItem.m_dtFinished.ToLongTimeString()
-        ' Cuts the fractional seconds, e.g. "00:05:12.3450000" shows as "00:05:12".
-        txtTime.Text = timespan.ToString().Substring(0, 8)
+        ' Whole hours, minutes and seconds, so a job of one day and five minutes shows as "24:05:00".
+        txtTime.Text = Int(timespan.TotalHours).ToString("00") & ":" & timespan.Minutes.ToString("00") & ":" & timespan.Seconds.ToString("00")
 
         'display what actions were performed
         Select Case m_QueueItem.m_Actions

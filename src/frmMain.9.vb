@@ -175,9 +175,9 @@ Partial Public Class frmMain
                 Else
                     item.SubItems.Add("")
                 End If
-                ' This keeps the first eight characters of the TimeSpan text, e.g.
-                ' "00:03:27.5120000" becomes "00:03:27".
-                item.SubItems.Add(queueTime.ToString.Substring(0, 8))
+                ' Whole hours, minutes and seconds, so a job of one day and five minutes shows as
+                ' "24:05:00".
+                item.SubItems.Add(Int(queueTime.TotalHours).ToString("00") & ":" & queueTime.Minutes.ToString("00") & ":" & queueTime.Seconds.ToString("00"))
                 item.SubItems.Add(q.m_dtStarted.ToShortDateString() & " " & q.m_dtStarted.ToLongTimeString())
                 item.SubItems.Add(q.m_dtFinished.ToShortDateString() & " " & q.m_dtFinished.ToLongTimeString())
                 item.SubItems.Add(q.m_strSourceFolder)
