@@ -117,6 +117,7 @@ Partial Public Class frmMain
                             "  " & queueItem.m_dtStartAt.ToShortTimeString
                         lvi.ImageIndex = 9
                     End If
+                    frmNewTime.Dispose()
                     frmNewTime = Nothing
                     m_bSystemQueuePause = False
                 Catch ex As Exception
