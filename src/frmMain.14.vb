@@ -459,9 +459,12 @@ Partial Public Class frmMain
                 ' A missing or unreadable cover leaves the box empty and square.
                 Try
                     If File.Exists(m_strCurrentFolderCover) Then
-                        strm = New FileStream(m_strCurrentFolderCover, FileMode.Open)
-                        img = Image.FromStream(strm)
-                        strm.Close()
+                        strm = New FileStream(m_strCurrentFolderCover, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                        Try
+                            img = Image.FromStream(strm)
+                        Finally
+                            strm.Close()
+                        End Try
                         strm = Nothing
                     End If
                 Catch ex As System.Exception
@@ -622,7 +625,7 @@ Partial Public Class frmMain
                                 lvi.SubItems.Add(clsQueueItem.GetResultDescription(monitorSet2.m_QueueItem, "Finished - Incomplete"))
                                 lvi.ImageIndex = clsQueueItem.GetResultIconNo(monitorSet2.m_QueueItem, 3) '-- ApplicationWarning
                             Case clsQueueItem.QueueItemResult.Error
-                                lvi.SubItems.Add(clsQueueItem.GetResultDescription(monitorSet2.m_QueueItem, "???"))
+                                lvi.SubItems.Add(clsQueueItem.GetResultDescription(monitorSet2.m_QueueItem, "Finished - Error"))
                                 lvi.ImageIndex = clsQueueItem.GetResultIconNo(monitorSet2.m_QueueItem, 5) '-- ApplicationError
                         End Select
                     Else
