@@ -160,9 +160,8 @@ Partial Public Class frmMain
                 If strOutputLine.EndsWith("%") AndAlso strOutputLine.Length > 1 Then
                     strOutputLine = strOutputLine.Substring(0, strOutputLine.Length - 1)
                     'try parse the % value
-                    If IsNumeric(strOutputLine) Then
+                    If Double.TryParse(strOutputLine, NumberStyles.Float, CultureInfo.InvariantCulture, dPct) Then
                         strMode = "verifying"
-                        dPct = Double.Parse(strOutputLine, CultureInfo.InvariantCulture)
                         ' Clamps to 0..100 before CInt, which rounds to nearest even, so 99.5
                         ' reports 100.
                         If dPct > 100 Then dPct = 100
@@ -199,9 +198,10 @@ Partial Public Class frmMain
                 End If
                 ' Drops the trailing "%", which the EndsWith check above guarantees is present.
                 strOutputLine = strOutputLine.Substring(0, strOutputLine.Length - 1)
+                ' Keeps only the text after the last space, so a filename before the value is dropped.
+                strOutputLine = strOutputLine.Substring(strOutputLine.LastIndexOf(" ") + 1)
                 'try parse the % value
-                If IsNumeric(strOutputLine) Then
-                    dPct = Double.Parse(strOutputLine, CultureInfo.InvariantCulture)
+                If Double.TryParse(strOutputLine, NumberStyles.Float, CultureInfo.InvariantCulture, dPct) Then
                     If dPct > 100 Then dPct = 100
                     If dPct < 0 Then dPct = 0
                     Me.QueueWorker.ReportProgress(PROGRESSSTATE_SETPARREPAIRINGPCT, CInt(dPct))
