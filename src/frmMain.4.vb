@@ -113,6 +113,7 @@ Partial Public Class frmMain
             UpdateTabCaptions()
             ' Lets the next timer tick process at once instead of waiting for the counter.
             m_bProcessNow = True
+            Return True
 
         Else
             nf = Nothing
