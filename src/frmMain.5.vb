@@ -198,6 +198,7 @@ Partial Public Class frmMain
                 ' Detaching the handler stops this form from receiving more events from the
                 ' finished process.
                 RemoveHandler procPAR.OutputDataReceived, AddressOf ParProcess_OutputDataReceived
+                procPAR.Dispose()
                 procPAR = Nothing
                 Dim ts As TimeSpan = (Now - dtPARStart)
                 Me.WorkerAddToLog(qi.SetDesc, "PAR application finished. Elapsed time: " & ts.TotalSeconds.ToString("0.0000") & " second(s).", LogEventType.Info)
@@ -617,17 +618,18 @@ Partial Public Class frmMain
                         'Mark file as joined
                         data.m_bIsJoined = True
                         nFilesJoinedCount += 1
-                        If Not qi.m_SplitDstFiles.Contains(qi.m_SplitDstFiles) Then
+                        If Not qi.m_SplitDstFiles.Contains(data.m_strFilename) Then
                             qi.m_SplitDstFiles.Add(data.m_strFilename)
                         End If
 
                     Catch ex As Exception
                         data.m_bIsJoined = False
-                        data.m_SplitFiles.Clear()
                         Me.WorkerAddToLog(qi.SetDesc, "Error joining file """ & data.m_strFilename & """ from " & data.m_SplitFiles.Count.ToString & " parts. Error: " & ex.Message, LogEventType.Error)
+                        data.m_SplitFiles.Clear()
                         Try
                             If streamWrite IsNot Nothing Then
                                 streamWrite.Close()
+                                File.Delete(qi.m_strSourceFolder & data.m_strFilename)
                             End If
                             streamWrite = Nothing
                             If streamRead IsNot Nothing Then
