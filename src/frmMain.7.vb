@@ -111,6 +111,7 @@ Partial Public Class frmMain
 
                     Try
                         sRARPassword = ""
+                        dtStartTime = Now
 
                         ' Instantiate decompressor
                         RAR = New Decompressor(String.Concat(qi.m_strSourceFolder, strPrimaryRAR))
@@ -152,15 +153,6 @@ Partial Public Class frmMain
                             End If
                         End Try
 
-                        ' See if we've unpacked to a sub-folder in the destination folder
-                        If bUnpackedRAR AndAlso Not qi.m_bUnpackedSubFolder Then
-                            For Each strFile As Decompressor.RAREntry In RAR.RARFiles
-                                If strFile.FileName.Contains("\") Then
-                                    qi.m_bUnpackedSubFolder = True
-                                End If
-                            Next
-                        End If
-
                         ' Unpack using passwords from the list
                         If Not bUnpackedRAR AndAlso qi.m_bRARNeedsPassword AndAlso RARPasswords IsNot Nothing Then
                             Dim strPassword As String = ""
@@ -171,6 +163,7 @@ Partial Public Class frmMain
                                     WorkerAddToLog(qi.SetDesc, "Attempting to use password " & (iLoop + 1).ToString() & " for archive  """ & strPrimaryRAR & """...", LogEventType.Info)
                                     RAR.SetPromptPassword(strPassword)
                                     RAR.UnPackAll(strUnpackFolder)
+                                    bUnpackedRAR = True
 
                                     sRARPassword = strPassword
                                     WorkerAddToLog(qi.SetDesc, "Password " & (iLoop + 1).ToString() & " seemed to match archive """ & strPrimaryRAR & """...", LogEventType.Info)
@@ -188,6 +181,15 @@ Partial Public Class frmMain
                                     Else : Throw rex
                                     End If
                                 End Try
+                            Next
+                        End If
+
+                        ' See if we've unpacked to a sub-folder in the destination folder
+                        If bUnpackedRAR AndAlso Not qi.m_bUnpackedSubFolder Then
+                            For Each strFile As Decompressor.RAREntry In RAR.RARFiles
+                                If strFile.FileName.Contains("\") Then
+                                    qi.m_bUnpackedSubFolder = True
+                                End If
                             Next
                         End If
 
