@@ -217,6 +217,7 @@ Partial Public Class frmMain
                         If bFolderCoverTypeMatch Then Exit For
                     Next
                     strFiles = Nothing
+                    If bFolderCoverTypeMatch Then Exit For
                 Next
 
                 'if we get this far we have not found a wildcard/type match
