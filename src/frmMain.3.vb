@@ -144,8 +144,8 @@ Partial Public Class frmMain
         ' so FormClosing does not save settings that were never read.
         m_bSaveSettingsOnClose = True
         'Set defaults for Notify window.
-        Dim nPosX As Integer = Screen.PrimaryScreen.WorkingArea.Width - m_Notify.Width
-        Dim nPosY As Integer = Screen.PrimaryScreen.WorkingArea.Height - m_Notify.Height
+        Dim nPosX As Integer = Screen.PrimaryScreen.WorkingArea.Right - m_Notify.Width
+        Dim nPosY As Integer = Screen.PrimaryScreen.WorkingArea.Bottom - m_Notify.Height
         m_Notify.Location = New Point(nPosX, nPosY)
         m_Notify.Left = nPosX : m_Notify.Top = nPosY
         ' The setting is a percentage and opacity ranges from 0 to 1. "/" yields a Double, so 80

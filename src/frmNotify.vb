@@ -36,6 +36,7 @@ Public Class frmNotify
             Dim GradBounds As Rectangle = Me.ClientRectangle
             GradBrush = New Drawing2D.LinearGradientBrush(GradBounds, Color1, Color2, GradientAngle)
             Gfx.FillRectangle(GradBrush, GradBounds)
+            GradBrush.Dispose()
             GradBrush = Nothing
             GradBounds = Nothing
         ElseIf PaintEvents IsNot Nothing Then
@@ -53,6 +54,7 @@ Public Class frmNotify
             Gfx.FillRectangle(BorderBrush, BorderBounds.Left, BorderBounds.Top, BorderWidth, BorderBounds.Height)
             Gfx.FillRectangle(BorderBrush, BorderBounds.Width - BorderWidth, BorderBounds.Top, BorderWidth, BorderBounds.Height)
 
+            BorderBrush.Dispose()
             BorderBrush = Nothing
         End If
     End Sub
@@ -151,10 +153,10 @@ Public Class frmNotify
 
         '##############
 
-        Dim nWidth As Integer = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
+        Dim nWidth As Integer = Screen.PrimaryScreen.WorkingArea.Right - Me.Width
         ' This anchors the popup to the lower-right of the primary working area, which leaves out
         ' the taskbar.
-        Dim nHeight As Integer = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+        Dim nHeight As Integer = Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height
 
         Me.Location = New System.Drawing.Point(nWidth, nHeight)
         Me.Left = nWidth
@@ -202,8 +204,8 @@ Public Class frmNotify
 
             Timer1.Enabled = False
 
-            ' Clearing this only when the countdown hides the window lets the next ShowProgress
-            ' run again.
+            ' Clearing this when the countdown (or a click) hides the window lets the next
+            ' ShowProgress run again.
             m_bProgressOpen = False
 
             Me.Hide()
@@ -227,8 +229,8 @@ Public Class frmNotify
 
         ' The position is computed from the new height, so the bottom edge stays on the working
         ' area edge as the window grows or shrinks.
-        Dim nX As Integer = Screen.PrimaryScreen.WorkingArea.Width - nWidth
-        Dim nY As Integer = Screen.PrimaryScreen.WorkingArea.Height - nHeight
+        Dim nX As Integer = Screen.PrimaryScreen.WorkingArea.Right - nWidth
+        Dim nY As Integer = Screen.PrimaryScreen.WorkingArea.Bottom - nHeight
 
         Me.Location = New System.Drawing.Point(nX, nY)
         Me.Left = nX
@@ -379,6 +381,7 @@ Public Class frmNotify
 
     Private Sub frmNotify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Click, lblText.Click, lblCaption.Click, lblSource.Click, lblSet.Click, lblDestination.Click, PictureBox2.Click, lblProgress.Click, PictureBox1.Click
         Me.StopTimer()
+        m_bProgressOpen = False
         Me.ReposWindow()
         Me.Hide()
     End Sub
