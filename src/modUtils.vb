@@ -9,13 +9,13 @@ Module modUtils
     ''' </summary>
     Private Structure SHFILEOPSTRUCT
 
-        Dim hwnd As Integer
+        Dim hwnd As IntPtr
         Dim wFunc As Integer
         Dim pFrom As String
         Dim pTo As String
         Dim fFlags As Short
         Dim fAnyOperationsAborted As Boolean
-        Dim hNameMappings As Integer
+        Dim hNameMappings As IntPtr
         Dim lpszProgressTitle As String
 
     End Structure
@@ -44,13 +44,14 @@ Module modUtils
                 swr = New IO.StreamWriter(strFilename)
             End If
             swr.Write(strData)
+            swr.Flush()
         Catch ex As Exception
             ' Failure surfaces as an exception that names the file.
             SELROZAThrowException("[String2File]", "Error opening file """ & strFilename & """.", , ex)
             Return False
         Finally
             Try
-                ' Close flushes the buffered text, and any error it raises is discarded.
+                ' Close releases the file, and any error it raises is discarded.
                 If swr IsNot Nothing Then swr.Close()
             Catch exInner As Exception
             End Try
