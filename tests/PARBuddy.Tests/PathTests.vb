@@ -101,10 +101,17 @@ Public Class PathTests
         File.WriteAllText(strFolder & "Holiday.nfo", "info")
         File.WriteAllText(strFolder & "Holiday.sfv", "crc")
         File.WriteAllText(strFolder & "Other.nfo", "not related")
+        ' Covers of two configured types: the first type gives the folder its one cover.
+        g_Settings.m_FolderCoverWildcards.Add("cover")
+        File.WriteAllText(strDest & "cover.jpg", "jpg")
+        File.WriteAllText(strDest & "cover.jpeg", "jpeg")
         Dim qi As clsQueueItem = NewJob(strPar2, clsQueueItem.QueueItemAction.CheckRepairMove, strDest)
         qi.m_bRelatedFiles = True
         qi.m_bCleanupFiles = True
+        qi.m_bMakeFolderCover = True
         RunJob(frm, qi)
+        Assert.Equal(strDest & "folder.jpg", qi.m_strFolderCover)
+        Assert.False(File.Exists(strDest & "folder.jpeg"))
         Assert.True(qi.m_Result = clsQueueItem.QueueItemResult.Complete, qi.m_strResult)
         Assert.Equal({"Holiday.nfo"}, qi.m_RelatedFiles.Items.Cast(Of String).ToArray())
         Assert.True(File.Exists(strDest & "Holiday.nfo"))

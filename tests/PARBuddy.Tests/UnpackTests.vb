@@ -72,6 +72,15 @@ Public Class UnpackTests
         qi = Unpack(frm, "Movie.rar sub\movie.txt=movie.txt sub\readme.txt=readme.txt", Sub(q) q.m_bFlattenDestinationAfterUnpack = True)
         AssertUnpacked(qi, "")
         Assert.False(Directory.Exists(m_strDest & "sub"))
+
+        ' An archive opened with a password from the list is flattened too.
+        m_strSource = NewFolder() : m_strDest = NewFolder()
+        File.WriteAllText(m_strSource & "movie.txt", "movie data") : File.WriteAllText(m_strSource & "readme.txt", "hello")
+        g_Settings.m_bUseRARPasswordList = True
+        g_Settings.m_RARPasswordList.Add("secret")
+        qi = Unpack(frm, "--password secret Movie.rar sub\movie.txt=movie.txt sub\readme.txt=readme.txt", Sub(q) q.m_bFlattenDestinationAfterUnpack = True)
+        AssertUnpacked(qi, "")
+        Assert.False(Directory.Exists(m_strDest & "sub"))
     End Sub
 
     <Fact>
