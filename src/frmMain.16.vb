@@ -223,7 +223,7 @@ Partial Public Class frmMain
         End If
         ' Percent 1 carries the status text and is sent for every line, including ones not
         ' recognised above.
-        Me.QueueWorker.ReportProgress(1, strProgress & "...")
+        Me.QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, strProgress & "...")
 
         'add to log if mode changed (but don't if it starts empty, this happens at the start but we do not want "PAR foo file(s)")
         If strMode.Length > 0 AndAlso strMode <> Me.m_strParAction Then

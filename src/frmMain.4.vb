@@ -540,7 +540,7 @@ Partial Public Class frmMain
         ' "Set1<:>[INFO]job started.". DoWork uses 1 for status text. An event type not listed
         ' here leaves the tag empty. ReportProgress raises ProgressChanged on the UI thread and
         ' throws if WorkerReportsProgress is False.
-        QueueWorker.ReportProgress(0, strSet & "<:>" & s & strDescription)
+        QueueWorker.ReportProgress(PROGRESSSTATE_ADDTOLOG, strSet & "<:>" & s & strDescription)
     End Sub
 
     Private Sub QueueWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles QueueWorker.DoWork
@@ -550,7 +550,7 @@ Partial Public Class frmMain
         qi.m_dtStarted = Now
         Try
             WorkerAddToLog(qi.SetDesc, Chr(34) & qi.SetDesc & Chr(34) & " job started.", LogEventType.StartJob)
-            QueueWorker.ReportProgress(1, Chr(34) & qi.SetDesc & Chr(34) & " job started...")
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, Chr(34) & qi.SetDesc & Chr(34) & " job started...")
             Process_Init(qi)
 
             Process_PAR(qi)
@@ -589,7 +589,7 @@ Partial Public Class frmMain
             WorkerAddToLog(qi.SetDesc, Chr(34) & qi.SetDesc _
                            & Chr(34) & " job finished" _
                            & " (" & res & ").", resL)
-            QueueWorker.ReportProgress(1, Chr(34) & qi.SetDesc _
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, Chr(34) & qi.SetDesc _
                            & Chr(34) & " job finished...")
 
         Catch ex As Exception

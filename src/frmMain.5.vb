@@ -62,7 +62,7 @@ Partial Public Class frmMain
             m_strParStatus = strActionText & " """ & qi.SetDesc() & """"
 
             'Report progress
-            QueueWorker.ReportProgress(1, m_strParStatus & "...")
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, m_strParStatus & "...")
 
             If bUseStaticPARFiles Then
 
@@ -132,7 +132,7 @@ Partial Public Class frmMain
                 Me.WorkerAddToLog(qi.SetDesc, "PAR application finished. Elapsed time: " & ts.TotalSeconds.ToString("0.0000") & " second(s).", LogEventType.Info)
                 m_strParAction = ""
 
-                QueueWorker.ReportProgress(1, m_strParStatus & "...")
+                QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, m_strParStatus & "...")
 
                 'Get output
                 qi.m_strPAROutput = File2String(strPARTempFile, True, True).Replace(vbLf, "")
@@ -146,7 +146,7 @@ Partial Public Class frmMain
             Else
 
                 'Events
-                QueueWorker.ReportProgress(3, qi.m_bNotify)
+                QueueWorker.ReportProgress(PROGRESSSTATE_SHOWPROGRESSBAR, qi.m_bNotify)
                 ' m_strParOutput is cleared before the start and read after exit as the collected
                 ' output of the run.
                 m_strParOutput = ""
@@ -206,10 +206,10 @@ Partial Public Class frmMain
                 m_strParSetname = ""
 
                 'Report progress
-                QueueWorker.ReportProgress(1, m_strParStatus & "...")
+                QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, m_strParStatus & "...")
 
                 'Remove progress field
-                QueueWorker.ReportProgress(5, qi.m_bNotify)
+                QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, qi.m_bNotify)
 
                 qi.m_strPAROutput = m_strParOutput
                 m_strParOutput = ""
@@ -472,7 +472,7 @@ Partial Public Class frmMain
             ' Only the events path attached a handler and reported state 3, so only it needs
             ' undoing here.
             If Not bUseStaticPARFiles Then
-                QueueWorker.ReportProgress(5, qi.m_bNotify)
+                QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, qi.m_bNotify)
                 Try
                     If procPAR IsNot Nothing Then
                         RemoveHandler procPAR.OutputDataReceived, AddressOf ParProcess_OutputDataReceived
@@ -528,7 +528,7 @@ Partial Public Class frmMain
 
         Try
             WorkerAddToLog(qi.SetDesc, "Looking for files to join.", LogEventType.Info)
-            QueueWorker.ReportProgress(1, "Looking for files to join...")
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Looking for files to join...")
 
             'Loop through sources/targets and look for .001, .002, etc.
             For Each Data As clsParFileInfo In qi.m_PrimaryFiles.Files
@@ -588,7 +588,7 @@ Partial Public Class frmMain
             For Each data As clsParFileInfo In qi.m_PrimaryFiles.Files
                 If data.m_Status = clsParFileInfo.FileStatus.TargetMissing AndAlso Not IsNothing(data.m_SplitFiles) Then
                     WorkerAddToLog(qi.SetDesc, "Joining file """ & data.m_strFilename & """ from " & data.m_SplitFiles.Count.ToString & " parts.", LogEventType.Info)
-                    QueueWorker.ReportProgress(1, "Joining file """ & data.m_strFilename & """ from " & data.m_SplitFiles.Count.ToString & " parts...")
+                    QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Joining file """ & data.m_strFilename & """ from " & data.m_SplitFiles.Count.ToString & " parts...")
                     Dim strSrc As String
                     Try
                         'Create new file as output

@@ -39,7 +39,7 @@ Partial Public Class frmMain
             ' Add log entry
             Call WorkerAddToLog(qi.SetDesc, "Looking for related files.", frmMain.LogEventType.Info)
             ' Add status update
-            Me.QueueWorker.ReportProgress(1, "Looking for related files...")
+            Me.QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Looking for related files...")
 
             Dim strFilename As String
             Dim bInWildcards As Boolean

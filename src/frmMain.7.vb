@@ -27,7 +27,7 @@ Partial Public Class frmMain
 
             Try
                 WorkerAddToLog(qi.SetDesc, "Unpacking RAR file(s)", LogEventType.Info)
-                QueueWorker.ReportProgress(1, "Unpacking RAR file(s)...")
+                QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Unpacking RAR file(s)...")
 
                 Dim strTestWriteError As String = ""
                 PrimaryArchives = GetPrimaryArchives(qi)
@@ -71,7 +71,7 @@ Partial Public Class frmMain
                         qi.m_strErrorDetails = strTestWriteError
                         qi.m_bDestNotFound = True
                         WorkerAddToLog(qi.SetDesc, "Destination folder/drive does not exist or cannot be written to at this time. Folder: " & strUnpackFolder, LogEventType.DestNotFound)
-                        QueueWorker.ReportProgress(5, "")
+                        QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, "")
                         Exit Sub
                     End If
                 Catch exFolderExistence As Exception
@@ -118,9 +118,9 @@ Partial Public Class frmMain
 
                         ' Unpack archive
                         WorkerAddToLog(qi.SetDesc, "Unpacking """ & strPrimaryRAR & """ to """ & strUnpackFolder & """.", LogEventType.UnpackFile)
-                        QueueWorker.ReportProgress(1, "Unpacking """ & strPrimaryRAR & """ to """ & strUnpackFolder & """...")
-                        QueueWorker.ReportProgress(3, qi.m_bNotify)
-                        QueueWorker.ReportProgress(8)
+                        QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Unpacking """ & strPrimaryRAR & """ to """ & strUnpackFolder & """...")
+                        QueueWorker.ReportProgress(PROGRESSSTATE_SHOWPROGRESSBAR, qi.m_bNotify)
+                        QueueWorker.ReportProgress(PROGRESSSTATE_STARTUNPACKING)
                         ' The handler is removed on both the success path and the error path
                         ' before the decompressor is dropped.
                         AddHandler RAR.Unpacking, AddressOf UnpackingProgress
@@ -167,12 +167,12 @@ Partial Public Class frmMain
 
                                     sRARPassword = strPassword
                                     WorkerAddToLog(qi.SetDesc, "Password " & (iLoop + 1).ToString() & " seemed to match archive """ & strPrimaryRAR & """...", LogEventType.Info)
-                                    QueueWorker.ReportProgress(1, "Password """ & strPassword & """ seemed to match archive """ & strPrimaryRAR & """...")
+                                    QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Password """ & strPassword & """ seemed to match archive """ & strPrimaryRAR & """...")
                                     Exit For
                                 Catch rex As Exception
                                     ' Rethrow exception if error not password related
                                     If rex.Message.ToLower.Contains("crc/password error") Then
-                                        QueueWorker.ReportProgress(1, "Password failed...")
+                                        QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Password failed...")
                                         ' Throw if at end of loop - no passwords succeeded
                                         If iLoop = RARPasswords.Count - 1 Then
                                             WorkerAddToLog(qi.SetDesc, "No passwords were valid for archive """ & strPrimaryRAR & """", LogEventType.Error)
@@ -200,8 +200,8 @@ Partial Public Class frmMain
                         lRARTotalFilesInSet += lRARTotalFiles
 
                         ' Reset progress bar
-                        QueueWorker.ReportProgress(5, "")
-                        QueueWorker.ReportProgress(9)
+                        QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, "")
+                        QueueWorker.ReportProgress(PROGRESSSTATE_STOPPEDUNPACKING)
 
                         ' Done with this volume - dispose it and move on to next
                         RemoveHandler RAR.Unpacking, AddressOf UnpackingProgress
@@ -211,10 +211,10 @@ Partial Public Class frmMain
                         Dim spAncestorSpan As TimeSpan = Now - dtStartTime
 
                         ' Done with the set
-                        QueueWorker.ReportProgress(5, "")
-                        QueueWorker.ReportProgress(9)
+                        QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, "")
+                        QueueWorker.ReportProgress(PROGRESSSTATE_STOPPEDUNPACKING)
                         WorkerAddToLog(qi.SetDesc, "Unpacking done. " & lRARTotalFiles.ToString() & " file(s) extracted. Elapsed time: " & spAncestorSpan.TotalSeconds.ToString("0.0000") & " second(s).", LogEventType.Info)
-                        QueueWorker.ReportProgress(1, "Unpacking done. " & lRARTotalFiles.ToString() & " file(s) extracted.")
+                        QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Unpacking done. " & lRARTotalFiles.ToString() & " file(s) extracted.")
                     Catch ex As Exception
                         ' Any failure stops the whole item at this archive. Later archives are not
                         ' tried, and the copy and delete steps below are skipped, so source files
@@ -235,8 +235,8 @@ Partial Public Class frmMain
                         WorkerAddToLog(qi.SetDesc, "Error unpacking RAR file """ & strPrimaryRAR & """. " & ex.Source & " : " & ex.Message, LogEventType.Error)
 
                         ' Clean up progress bar
-                        QueueWorker.ReportProgress(5, "")
-                        QueueWorker.ReportProgress(9)
+                        QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, "")
+                        QueueWorker.ReportProgress(PROGRESSSTATE_STOPPEDUNPACKING)
                         Exit Sub
                     End Try
                 Next
@@ -248,7 +248,7 @@ Partial Public Class frmMain
                 ' Copy other related files
                 '===========================
                 If qi.DifferentLocations() Then
-                    QueueWorker.ReportProgress(1, "Copying files...")
+                    QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Copying files...")
 
                     ' Copy set files that aren't PAR 2 or RAR files
                     For Each FileParInfo As clsParFileInfo In qi.m_PrimaryFiles.Files
@@ -291,7 +291,7 @@ Partial Public Class frmMain
                 '=============================
                 If qi.m_bDeleteSourceFiles Then
                     WorkerAddToLog(qi.SetDesc, "Deleting source files.", LogEventType.Info)
-                    QueueWorker.ReportProgress(1, "Deleting source files...")
+                    QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Deleting source files...")
                     For Each FileParInfo As clsParFileInfo In qi.m_PrimaryFiles.Files
                         Try
                             If System.IO.File.Exists(qi.m_strSourceFolder & FileParInfo.m_strFilename) Then
@@ -313,7 +313,7 @@ Partial Public Class frmMain
 
                     ' Delete related files
                     WorkerAddToLog(qi.SetDesc, "Deleting related files.", LogEventType.Info)
-                    QueueWorker.ReportProgress(1, "Deleting related files...")
+                    QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Deleting related files...")
                     For Each strFile As String In qi.m_RelatedFiles.Items
                         Try
                             If System.IO.File.Exists(qi.m_strSourceFolder & strFile) Then
@@ -440,7 +440,7 @@ Partial Public Class frmMain
             Dim iPercentComplete As Integer = (fUnpackedSize / fTotalSize * 100)
             If iPercentComplete < 0 Then iPercentComplete = 0
             If iPercentComplete > 100 Then iPercentComplete = 100
-            QueueWorker.ReportProgress(4, iPercentComplete)
+            QueueWorker.ReportProgress(PROGRESSSTATE_SETUNPACKINGPCT, iPercentComplete)
         Catch exProgress As Exception
             SELROZAThrowException("[UnpackingProgress]", "UnpackingProgress error.", "", exProgress)
         End Try

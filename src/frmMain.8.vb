@@ -21,7 +21,7 @@ Partial Public Class frmMain
 
         Dim strSourceFile As String = ""
         Dim strDestFile As String = ""
-        QueueWorker.ReportProgress(1, "Moving files...")
+        QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Moving files...")
 
         Try
 
@@ -52,7 +52,7 @@ Partial Public Class frmMain
                 WorkerAddToLog(qi.SetDesc, "Destination folder/drive does not exist or cannot be written to at this time. Folder: " & qi.m_strDestinationFolder, frmMain.LogEventType.DestNotFound)
                 ' Code 5 hides the bar and popup progress; it is also sent after a successful or
                 ' failed move below.
-                QueueWorker.ReportProgress(5, "")
+                QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, "")
                 Exit Sub
             End If
         Catch ex As Exception
@@ -71,13 +71,13 @@ Partial Public Class frmMain
             If intCurrentPct > 100 Then intCurrentPct = 100
             ' Code 3 resets and shows the bar, with UserState saying whether the popup should show
             ' progress; code 6 then sets the percentage, starting at 0.
-            QueueWorker.ReportProgress(3, qi.m_bNotify)
-            QueueWorker.ReportProgress(6, 0)
+            QueueWorker.ReportProgress(PROGRESSSTATE_SHOWPROGRESSBAR, qi.m_bNotify)
+            QueueWorker.ReportProgress(PROGRESSSTATE_SETMOVINGPCT, 0)
 
             'Move the primaries
             For Each Item As clsParFileInfo In qi.m_PrimaryFiles.Files
                 'Update the current status
-                QueueWorker.ReportProgress(1, "Moving """ & Item.m_strFilename & """...")
+                QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Moving """ & Item.m_strFilename & """...")
                 ' Folder and file name are joined with no separator, so m_strSourceFolder and
                 ' m_strDestinationFolder must already end in a path separator.
                 strSourceFile = qi.m_strSourceFolder & Item.m_strFilename
@@ -96,13 +96,13 @@ Partial Public Class frmMain
                 intCurrentPct = CInt((intCurrentCount / intCount) * 100)
                 If intCurrentPct < 0 Then intCurrentPct = 0
                 If intCurrentPct > 100 Then intCurrentPct = 100
-                QueueWorker.ReportProgress(6, intCurrentPct)
+                QueueWorker.ReportProgress(PROGRESSSTATE_SETMOVINGPCT, intCurrentPct)
             Next
 
             'Move the related
             For Each Item As String In qi.m_RelatedFiles.Items
                 'Update the current status
-                QueueWorker.ReportProgress(1, "Moving """ & Item & """...")
+                QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Moving """ & Item & """...")
                 strSourceFile = qi.m_strSourceFolder & Item
                 strDestFile = qi.m_strDestinationFolder & Item
                 WorkerAddToLog(qi.SetDesc, "Moving related file """ & strSourceFile & """ to """ & qi.m_strDestinationFolder & """.", LogEventType.MoveFile)
@@ -115,18 +115,18 @@ Partial Public Class frmMain
                 intCurrentPct = CInt((intCurrentCount / intCount) * 100)
                 If intCurrentPct < 0 Then intCurrentPct = 0
                 If intCurrentPct > 100 Then intCurrentPct = 100
-                QueueWorker.ReportProgress(6, intCurrentPct)
+                QueueWorker.ReportProgress(PROGRESSSTATE_SETMOVINGPCT, intCurrentPct)
             Next
 
-            QueueWorker.ReportProgress(5, "")
-            QueueWorker.ReportProgress(1, "Move complete.")
+            QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, "")
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Move complete.")
             qi.m_strResult = "Complete and moved to destination."
 
         Catch ex As Exception
             qi.m_Result = clsQueueItem.QueueItemResult.Error
             qi.m_strResult = "Error moving """ & strSourceFile & """ to """ & strDestFile & """."
             qi.m_strErrorDetails = ex.Source & " : " & ex.Message
-            QueueWorker.ReportProgress(5, "")
+            QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, "")
             WorkerAddToLog(qi.SetDesc, "Unexpected error occured moving files: " & ex.Message, frmMain.LogEventType.Error)
         End Try
 
@@ -146,7 +146,7 @@ Partial Public Class frmMain
         WorkerAddToLog(qi.SetDesc, "Making folder cover.", frmMain.LogEventType.Info)
 
 
-        QueueWorker.ReportProgress(1, "Making folder cover...")
+        QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Making folder cover...")
         Dim bFolderCoverCreated As Boolean = False
         Dim bFolderCoverTypeMatch As Boolean = False
         Dim bAlreadyExist As Boolean = False
@@ -254,10 +254,10 @@ Partial Public Class frmMain
 
         If bFolderCoverCreated = True Then
             WorkerAddToLog(qi.SetDesc, "Folder cover created: " & qi.m_strFolderCover, frmMain.LogEventType.Info)
-            QueueWorker.ReportProgress(1, "Folder cover created.")
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Folder cover created.")
         Else
             WorkerAddToLog(qi.SetDesc, "New folder cover not created", frmMain.LogEventType.Info)
-            QueueWorker.ReportProgress(1, "New folder cover not created.")
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "New folder cover not created.")
         End If
 
     End Sub
@@ -300,7 +300,7 @@ Partial Public Class frmMain
                 Dim bMatchesWildcard As Boolean
                 Dim strFilename As String
                 WorkerAddToLog(qi.SetDesc, "Delete unwanted files.", LogEventType.Info)
-                QueueWorker.ReportProgress(1, "Delete unwanted files...")
+                QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Delete unwanted files...")
 
                 Dim strSearchString As String = qi.m_strSetName
                 If bUnwantedAggrFolderName Then
@@ -383,7 +383,7 @@ Partial Public Class frmMain
         If qi.m_Result = clsQueueItem.QueueItemResult.Complete And qi.m_SplitSrcFiles.Count > 0 AndAlso qi.m_bDeleteSourceFiles Then
             'ok, join succeded and we should delete these source files
             WorkerAddToLog(qi.SetDesc, "Deleting split source files.", LogEventType.Info)
-            QueueWorker.ReportProgress(1, "Deleting split source files...")
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Deleting split source files...")
             For Each strFilename As String In qi.m_SplitSrcFiles
                 Process_DeleteFile(qi, qi.m_strSourceFolder & strFilename)
             Next
@@ -468,7 +468,7 @@ Partial Public Class frmMain
         Try
 
             WorkerAddToLog(qi.SetDesc, "Deleting empty source folder """ & qi.m_strSourceFolder & """.", LogEventType.DeleteFolder)
-            QueueWorker.ReportProgress(1, "Deleting empty source folder...")
+            QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Deleting empty source folder...")
 
             ' The non-recursive delete throws if anything appeared in the folder after the checks
             ' above; the error is only logged.
@@ -512,7 +512,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub QueueWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles QueueWorker.ProgressChanged
         Try
-            If e.ProgressPercentage = 0 Then
+            If e.ProgressPercentage = PROGRESSSTATE_ADDTOLOG Then
                 '0 = add to log
                 Dim strstate As String = CStr(e.UserState)
                 Dim strJobname As String = ""
@@ -579,7 +579,7 @@ Partial Public Class frmMain
                 End If
 
                 AddToLog(strJobname, strstate, elogType)
-            ElseIf e.ProgressPercentage = 1 Then
+            ElseIf e.ProgressPercentage = PROGRESSSTATE_STATUSTEXT Then
                 Dim strstate As String = CStr(e.UserState)
                 ' Skips the assignment when the text is unchanged, so repeated status messages
                 ' cause no repaint.
@@ -588,7 +588,7 @@ Partial Public Class frmMain
                 Else
                     lblStatus.Text = strstate
                 End If
-            ElseIf e.ProgressPercentage = 3 Then
+            ElseIf e.ProgressPercentage = PROGRESSSTATE_SHOWPROGRESSBAR Then
                 JobProgress.Value = 0
                 JobProgress.Visible = True
                 ' UserState must convert to Boolean; Process_DoMoving sends qi.m_bNotify.
@@ -596,7 +596,7 @@ Partial Public Class frmMain
                 If bShowNotify And g_Settings.m_bProgressNotifyPopup Then
                     m_Notify.ShowProgress()
                 End If
-            ElseIf e.ProgressPercentage = 4 Then
+            ElseIf e.ProgressPercentage = PROGRESSSTATE_SETUNPACKINGPCT Then
                 'Percent complete
                 Dim pctg As Integer = CInt(e.UserState)
                 ' Value throws ArgumentOutOfRangeException outside the bar's Minimum..Maximum, so
@@ -607,18 +607,18 @@ Partial Public Class frmMain
                 m_Notify.SetProgressPct(pctg)
                 m_Notify.SetProgressText("Unpacking file(s)...")
                 NotifyIcon1.Text = "PAR Buddy - Unpacking: " & pctg.ToString & "%"
-            ElseIf e.ProgressPercentage = 5 Then
+            ElseIf e.ProgressPercentage = PROGRESSSTATE_HIDEPROGRESSBAR Then
                 JobProgress.Visible = False
                 JobProgress.Value = 0
                 NotifyIcon1.Text = "PAR Buddy - Processing..."
                 m_Notify.HideProgress()
-            ElseIf e.ProgressPercentage = 8 Then
+            ElseIf e.ProgressPercentage = PROGRESSSTATE_STARTUNPACKING Then
                 'Start unpacking
                 m_bQueueUnpacking = True
-            ElseIf e.ProgressPercentage = 9 Then
+            ElseIf e.ProgressPercentage = PROGRESSSTATE_STOPPEDUNPACKING Then
                 'stop unpacking
                 m_bQueueUnpacking = False
-            ElseIf e.ProgressPercentage = 6 Then
+            ElseIf e.ProgressPercentage = PROGRESSSTATE_SETMOVINGPCT Then
                 'Percent complete
                 Dim pctg As Integer = CInt(e.UserState)
                 JobProgress.Value = pctg
@@ -626,7 +626,7 @@ Partial Public Class frmMain
                 'Set the notify popupbox value
                 m_Notify.SetProgressPct(pctg)
                 m_Notify.SetProgressText("Moving file(s)...")
-            ElseIf e.ProgressPercentage = 7 Then
+            ElseIf e.ProgressPercentage = PROGRESSSTATE_SETCOPYINGPCT Then
                 'Percent complete
                 Dim pctg As Integer = CInt(e.UserState)
                 JobProgress.Value = pctg
