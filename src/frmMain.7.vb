@@ -208,12 +208,12 @@ Partial Public Class frmMain
                         RAR = Nothing
 
                         ' Return time elapsed
-                        Dim spAncestorSpan As TimeSpan = Now - dtStartTime
+                        Dim tsElapsed As TimeSpan = Now - dtStartTime
 
                         ' Done with the set
                         QueueWorker.ReportProgress(PROGRESSSTATE_HIDEPROGRESSBAR, "")
                         QueueWorker.ReportProgress(PROGRESSSTATE_STOPPEDUNPACKING)
-                        WorkerAddToLog(qi.SetDesc, "Unpacking done. " & lRARTotalFiles.ToString() & " file(s) extracted. Elapsed time: " & spAncestorSpan.TotalSeconds.ToString("0.0000") & " second(s).", LogEventType.Info)
+                        WorkerAddToLog(qi.SetDesc, "Unpacking done. " & lRARTotalFiles.ToString() & " file(s) extracted. Elapsed time: " & tsElapsed.TotalSeconds.ToString("0.0000") & " second(s).", LogEventType.Info)
                         QueueWorker.ReportProgress(PROGRESSSTATE_STATUSTEXT, "Unpacking done. " & lRARTotalFiles.ToString() & " file(s) extracted.")
                     Catch ex As Exception
                         ' Any failure stops the whole item at this archive. Later archives are not
