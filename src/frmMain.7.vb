@@ -102,9 +102,6 @@ Partial Public Class frmMain
                     If RARPasswords.Count = 0 Then RARPasswords = Nothing
                 End If
 
-                ' Get current time for later
-                dtStartTime = Now
-
                 ' Unrar all primary archives
                 For Each strPrimaryRAR As String In PrimaryArchives
                     Dim sRARPassword As String
