@@ -37,8 +37,7 @@ Public Class frmDetails
         txtDestinationFolder.Text = m_QueueItem.m_strDestinationFolder
         txtStarted.Text = m_QueueItem.m_dtStarted.ToShortDateString() + " " + m_QueueItem.m_dtStarted.ToLongTimeString()
         txtEnded.Text = m_QueueItem.m_dtFinished.ToShortDateString() + " " + m_QueueItem.m_dtFinished.ToLongTimeString()
-        ' Whole hours, minutes and seconds, so a job of one day and five minutes shows as "24:05:00".
-        txtTime.Text = Int(timespan.TotalHours).ToString("00") & ":" & timespan.Minutes.ToString("00") & ":" & timespan.Seconds.ToString("00")
+        txtTime.Text = DurationText(timespan)
 
         'display what actions were performed
         Select Case m_QueueItem.m_Actions

@@ -175,9 +175,7 @@ Partial Public Class frmMain
                 Else
                     item.SubItems.Add("")
                 End If
-                ' Whole hours, minutes and seconds, so a job of one day and five minutes shows as
-                ' "24:05:00".
-                item.SubItems.Add(Int(queueTime.TotalHours).ToString("00") & ":" & queueTime.Minutes.ToString("00") & ":" & queueTime.Seconds.ToString("00"))
+                item.SubItems.Add(DurationText(queueTime))
                 item.SubItems.Add(q.m_dtStarted.ToShortDateString() & " " & q.m_dtStarted.ToLongTimeString())
                 item.SubItems.Add(q.m_dtFinished.ToShortDateString() & " " & q.m_dtFinished.ToLongTimeString())
                 item.SubItems.Add(q.m_strSourceFolder)

@@ -137,6 +137,13 @@ Module modUtils
 
     End Function
 
+    ''' <summary>
+    ''' Whole hours, minutes and seconds, so a job of one day and five minutes shows as "24:05:00".
+    ''' </summary>
+    Public Function DurationText(ByVal ts As TimeSpan) As String
+        Return Int(ts.TotalHours).ToString("00") & ":" & ts.Minutes.ToString("00") & ":" & ts.Seconds.ToString("00")
+    End Function
+
     Public Function GetPathOnly(ByVal strFullFilename As String) As String
 
         Dim i As Integer
